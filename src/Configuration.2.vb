@@ -149,7 +149,7 @@ Partial Public Class Configuration
             writer.WriteLine(NumericUpDown5.Value)
             writer.WriteLine(NumericUpDown6.Value)
 
-            writer.WriteLine(NumericUpDown6.Value)
+            writer.WriteLine(NumericUpDown7.Value)
             writer.WriteLine(NumericUpDown8.Value)
             writer.WriteLine(NumericUpDown9.Value)
             writer.WriteLine(NumericUpDown10.Value)
