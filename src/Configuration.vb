@@ -3,6 +3,14 @@ Partial Public Class Configuration
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
+    ''' Close disposes the window and the next opening makes a new one, so each opening shows the saved
+    ''' settings again.
+    ''' </summary>
+    Private Sub Configuration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        load_settings_from_config_file()
+    End Sub
+
+    ''' <summary>
     ''' Reads config.txt one line per setting, in a fixed order. Each value is known only by its
     ''' position, so adding, removing or reordering a ReadLine shifts every later setting. Any
     ''' exception stops loading and shows a warning. Settings read before the failure stay applied;
@@ -57,16 +65,16 @@ Partial Public Class Configuration
             General.Ring_notification = data.ReadLine
             If General.Ring_notification = 1 Then
                 RadioButton1.Select()
-                General.RadioButton1.Select()
+                General.RadioButton1.Checked = True
             ElseIf General.Ring_notification = 2 Then
                 RadioButton2.Select()
-                General.RadioButton2.Select()
+                General.RadioButton2.Checked = True
             ElseIf General.Ring_notification = 3 Then
                 RadioButton3.Select()
-                General.RadioButton3.Select()
+                General.RadioButton3.Checked = True
             Else
                 RadioButton1.Select()
-                General.RadioButton1.Select()
+                General.RadioButton1.Checked = True
             End If
 
             General.Order_text_line = data.ReadLine
