@@ -891,9 +891,10 @@ Extra_Destination_fields:
                 RichTextBox_Current_Order.SelectionAlignment = HorizontalAlignment.Center
                 RichTextBox_Current_Order.AppendText(measurementStr & vbCrLf)
                 Current_position_from_the_top = Current_position_from_the_top + Distance_between_Delivery_Details + extrafieldsFont.GetHeight()
+                extra_fields_point = extra_fields_point + 1
 
             End If
-            extra_fields_point = extra_fields_point + 2
+            extra_fields_point = extra_fields_point + 1
         End While
 Payment_Method:
         RichTextBox_Current_Order.AppendText(vbCrLf)

@@ -151,6 +151,21 @@ Public Class OrderTests
     End Sub
 
     <Fact>
+    Public Sub Receipt_pairs_extra_fields_after_an_even_number_of_delivery_lines()
+        OnUi(Sub()
+                 Using script As New OrderScript("1#3001*Tea~1~0~1.50~%Ann Lee&Dock 4%$Cash~Pay on delivery$^Floor^2^Bell^Smith^~Call first~")
+                     Dim main = StartProgram(script.Url)
+                     main.Button2.PerformClick()
+                     Dim shown = main.RichTextBox_Current_Order.Text
+                     Assert.Contains("Floor      2", shown)
+                     Assert.Contains("Bell      Smith", shown)
+                     Assert.Equal(shown.IndexOf("Call first"), shown.LastIndexOf("Call first"))
+                     Assert.InRange(shown.IndexOf(main.Head_Note_Order_txt), 0, shown.IndexOf("Call first"))
+                 End Using
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Hidden_button_dumps_the_parsed_order_into_previous_orders()
         OnUi(Sub()
                  Using script As New OrderScript(Pizza)
