@@ -17,6 +17,7 @@ Partial Public Class Configuration
     ''' the rest keep their current values.
     ''' </summary>
     Public Sub load_settings_from_config_file()
+        Dim data As Object = Nothing
         Try
 
             Dim favoriteColors As String()
@@ -24,7 +25,7 @@ Partial Public Class Configuration
 
             ' Reads the file as UTF-16 (Encoding.Unicode), so whatever writes config.txt must use
             ' the same encoding. The relative path resolves against the current working directory.
-            Dim data As Object = New StreamReader("config.txt", System.Text.Encoding.Unicode)
+            data = New StreamReader("config.txt", System.Text.Encoding.Unicode)
 
             ' Each value goes to this settings screen and to General's matching control and field,
             ' so both screens start from the same values.
@@ -274,6 +275,7 @@ Partial Public Class Configuration
             data.Close()
 
         Catch ex As System.Exception
+            If data IsNot Nothing Then data.Close()
             ' The inner Try discards any exception from the message box itself, so a failing
             ' warning does not escape this method.
             Try

@@ -177,7 +177,7 @@ Public Class General
 
         Dim httpRequest As New WinHttp.WinHttpRequest
         Dim remote_url_to_look As String
-        remote_url_to_look = remote_url & "?code=" & pass_word & "&action=update_order" & "&order_id=" & j.ToString() & "&cpm=" & cs_cart_company_id & "&lang=" & cs_cart_lang_code
+        remote_url_to_look = remote_url & "?code=" & Uri.EscapeDataString(pass_word) & "&action=update_order" & "&order_id=" & j.ToString() & "&cpm=" & cs_cart_company_id & "&lang=" & cs_cart_lang_code
         Mystr = remote_url_to_look
         httpRequest.Open("POST", Mystr, True)
         Try
@@ -364,6 +364,7 @@ Public Class General
             If demo_flag Then
                 Head_Text_Line_1 = "This is a DEMO"
             End If
+            Current_position_from_the_top = from_top_number
             If Head_Text_Line_1 <> "" Then
                 headtext.Text = Head_Text_Line_1
                 StringToPrint = headtext.Text
@@ -371,7 +372,6 @@ Public Class General
                 measurementStr = StringToPrint.Substring(0, measuredColumns)
                 e.Graphics.DrawString(measurementStr, HeadFont, Brushes.Black, pageArea, stringFormat)
                 RichTextBox_Current_Order.Text = ""
-                Current_position_from_the_top = from_top_number
             End If
             If demo_flag Then
                 Head_Text_Line_2 = "This is a DEMO"
@@ -831,7 +831,7 @@ Extra_Destination_fields:
         Dim head_extrafieldsFont As Font
         head_extrafieldsFont = New Font("Arial", Extra_fields_Details_Bold_Font_size, FontStyle.Bold)
 
-        While extra_fields_point <= 100
+        While extra_fields_point < table_rows
             If value_type(extra_fields_point) = "extra_profile_field" Then
                 Try
                     If Current_position_from_the_top + Distance_for_extra_field_Head_from_previous_line + head_extrafieldsFont.GetHeight() >= Height_to_change_page Then
@@ -1036,7 +1036,7 @@ Payment_method_details:
 
         Dim httpRequest As New WinHttp.WinHttpRequest
         Dim remote_url_to_look As String
-        remote_url_to_look = remote_url & "?code=" & pass_word & "&action=getnew" & "&cpm=" & cs_cart_company_id & "&lang=" & cs_cart_lang_code
+        remote_url_to_look = remote_url & "?code=" & Uri.EscapeDataString(pass_word) & "&action=getnew" & "&cpm=" & cs_cart_company_id & "&lang=" & cs_cart_lang_code
         toke = remote_url_to_look
         Try
             httpRequest.Open("POST", toke, True)
@@ -1154,9 +1154,9 @@ Payment_method_details:
             value_type(6) = "product_cost"
             order_information(6) = "NULL"
             value_type(7) = "option_name"
-            order_information(row) = "NULL"
+            order_information(7) = "NULL"
             value_type(8) = "option_value"
-            order_information(row) = "NULL"
+            order_information(8) = "NULL"
         End Try
 
         Try
@@ -1258,7 +1258,7 @@ Payment_method_details:
         Dim toke As String
         Dim httpRequest As New WinHttp.WinHttpRequest
         Dim remote_url_to_look As String
-        remote_url_to_look = remote_url & "?code=" & pass_word & "&action=getnew" & "&cpm=" & cs_cart_company_id & "&lang=" & cs_cart_lang_code
+        remote_url_to_look = remote_url & "?code=" & Uri.EscapeDataString(pass_word) & "&action=getnew" & "&cpm=" & cs_cart_company_id & "&lang=" & cs_cart_lang_code
         toke = remote_url_to_look
         httpRequest.Open("POST", toke, True)
         Try
@@ -1294,6 +1294,7 @@ Payment_method_details:
         Catch ex As Exception
             TextBox1.Text += 1
             TextBox2.Text = "Check Internet Connection"
+            Exit Sub
         End Try
         j = 0
         first_row = 0
@@ -1365,9 +1366,9 @@ Payment_method_details:
             value_type(6) = "product_cost"
             order_information(6) = "NULL"
             value_type(7) = "option_name"
-            order_information(row) = "NULL"
+            order_information(7) = "NULL"
             value_type(8) = "option_value"
-            order_information(row) = "NULL"
+            order_information(8) = "NULL"
         End Try
 
         itemFont = New Font("Arial", Head_Text_Font1_size, FontStyle.Bold)

@@ -151,7 +151,7 @@ Public Class OrderTests
     End Sub
 
     <Fact>
-    Public Sub Receipt_pairs_extra_fields_after_an_even_number_of_delivery_lines()
+    Public Sub Receipt_pairs_extra_fields_after_an_even_number_of_delivery_lines_and_past_row_100()
         OnUi(Sub()
                  Using script As New OrderScript("1#3001*Tea~1~0~1.50~%Ann Lee&Dock 4%$Cash~Pay on delivery$^Floor^2^Bell^Smith^~Call first~")
                      Dim main = StartProgram(script.Url)
@@ -161,6 +161,10 @@ Public Class OrderTests
                      Assert.Contains("Bell      Smith", shown)
                      Assert.Equal(shown.IndexOf("Call first"), shown.LastIndexOf("Call first"))
                      Assert.InRange(shown.IndexOf(main.Head_Note_Order_txt), 0, shown.IndexOf("Call first"))
+
+                     script.GetNew = "1#3002*Tea~1~50~1.50~" & String.Concat(Enumerable.Repeat("Milk~~", 50)) & "%Ann Lee%$Cash~Pay on delivery$^Floor^3^~No Value~"
+                     main.Button2.PerformClick()
+                     Assert.Contains("Floor      3", main.RichTextBox_Current_Order.Text)
                  End Using
              End Sub)
     End Sub
