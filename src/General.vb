@@ -297,8 +297,8 @@ Public Class General
         Dim HeadFont As Font = New Font("Arial", Head_Text_Font1_size, FontStyle.Bold) 'Font's name and size!
         Dim Head2Font As Font = New Font("Arial", Head_Text_Font2_size, FontStyle.Bold) 'Font's name and size!
         Dim MainFont As Font = New Font("Arial", Normal_Text_Font1_size, FontStyle.Regular) 'Font's name and size!
-        Dim sendFont As Font = New Font("Arial", Normal_Text_3th_line_size, FontStyle.Regular) 'Font's name and size!
-        Dim mendFont As Font = New Font("Arial", Normal_Text_4th_line_size, FontStyle.Regular) 'Font's name and size!
+        Dim Line3Font As Font = New Font("Arial", Normal_Text_3th_line_size, FontStyle.Regular) 'Font's name and size!
+        Dim Line4Font As Font = New Font("Arial", Normal_Text_4th_line_size, FontStyle.Regular) 'Font's name and size!
         Dim MainFontPercent As Font = New Font("Arial", Normal_Product_Text_Font_size, FontStyle.Regular) 'Font's name and size!
         Dim MainFontPercentOptions As Font = New Font("Arial", Normal_Option_Text_Font_size, FontStyle.Regular) 'Font's name and size!
         Dim MainFontPercentTotalCost As Font
@@ -393,26 +393,26 @@ Public Class General
                 TextBox_Line_3.Text = Text_Line_3
                 StringToPrint = TextBox_Line_3.Text
                 pageArea.X = from_left_number
-                pageArea.Y = Current_position_from_the_top + Line_distance_from_second_line + sendFont.GetHeight()
+                pageArea.Y = Current_position_from_the_top + Line_distance_from_second_line + Line3Font.GetHeight()
                 pageArea.Width = e.MarginBounds.Width
                 pageArea.Height = e.MarginBounds.Height
-                e.Graphics.MeasureString(StringToPrint, sendFont, sizeF, stringFormat, measuredColumns, measuredRows)
+                e.Graphics.MeasureString(StringToPrint, Line3Font, sizeF, stringFormat, measuredColumns, measuredRows)
                 measurementStr = StringToPrint.Substring(0, measuredColumns)
-                e.Graphics.DrawString(measurementStr, sendFont, Brushes.Black, pageArea, stringFormat)
-                Current_position_from_the_top = Current_position_from_the_top + Line_distance_from_second_line + sendFont.GetHeight()
+                e.Graphics.DrawString(measurementStr, Line3Font, Brushes.Black, pageArea, stringFormat)
+                Current_position_from_the_top = Current_position_from_the_top + Line_distance_from_second_line + Line3Font.GetHeight()
             End If
             If Text_Line_4 <> "" Then
                 'Print Message Line 2
                 TextBox_Line_4.Text = Text_Line_4
                 StringToPrint = TextBox_Line_4.Text
                 pageArea.X = from_left_number
-                pageArea.Y = Current_position_from_the_top + Line_distance_from_3th_line + mendFont.GetHeight()
+                pageArea.Y = Current_position_from_the_top + Line_distance_from_3th_line + Line4Font.GetHeight()
                 pageArea.Width = e.MarginBounds.Width
                 pageArea.Height = e.MarginBounds.Height
-                e.Graphics.MeasureString(StringToPrint, mendFont, sizeF, stringFormat, measuredColumns, measuredRows)
+                e.Graphics.MeasureString(StringToPrint, Line4Font, sizeF, stringFormat, measuredColumns, measuredRows)
                 measurementStr = StringToPrint.Substring(0, measuredColumns)
-                e.Graphics.DrawString(measurementStr, mendFont, Brushes.Black, pageArea, stringFormat)
-                Current_position_from_the_top = Current_position_from_the_top + Line_distance_from_3th_line + mendFont.GetHeight()
+                e.Graphics.DrawString(measurementStr, Line4Font, Brushes.Black, pageArea, stringFormat)
+                Current_position_from_the_top = Current_position_from_the_top + Line_distance_from_3th_line + Line4Font.GetHeight()
             End If
 
             If value_type(0) = "order_id" Then
@@ -1023,9 +1023,9 @@ Payment_method_details:
     Sub get_order_and_put_to_table_only()
         'This is the marge of get_order_and _put_to_table
         Dim j As Integer
-        Dim Tekstplock As String
+        Dim text_block As String
         Dim start_pos As Integer
-        Dim flower As Integer
+        Dim end_pos As Integer
         Dim first_row As Integer
         Dim row As Integer
         Dim product_index As Integer
@@ -1098,8 +1098,8 @@ Payment_method_details:
         'Initializa first two values for the Order
         Try
             start_pos = InStr(1, order_string_from_web, Chr(42), CompareMethod.Text)
-            Tekstplock = Mid(order_string_from_web, 1, start_pos - 1)
-            tmpStringArray = Tekstplock.Split(Chr(35))
+            text_block = Mid(order_string_from_web, 1, start_pos - 1)
+            tmpStringArray = text_block.Split(Chr(35))
             value_type(0) = "order_id" : order_information(0) = tmpStringArray(1)
             value_type(1) = "items_amount" : order_information(1) = tmpStringArray(0)
         Catch ex As Exception
@@ -1109,18 +1109,18 @@ Payment_method_details:
         End Try
 
         Try
-            Tekstplock = ""
-            flower = InStr((start_pos + 1), order_string_from_web, Chr(37), CompareMethod.Text) 'InStr(First Appears % i mean the end of product Section
-            Tekstplock = Mid(order_string_from_web, start_pos + 1, flower - (start_pos + 1))
-            tmpStringArray = Tekstplock.Split(Chr(42))
-            order_string_from_web = Mid(order_string_from_web, flower, order_string_from_web.Length)
-            Tekstplock = ""
+            text_block = ""
+            end_pos = InStr((start_pos + 1), order_string_from_web, Chr(37), CompareMethod.Text) 'InStr(First Appears % i mean the end of product Section
+            text_block = Mid(order_string_from_web, start_pos + 1, end_pos - (start_pos + 1))
+            tmpStringArray = text_block.Split(Chr(42))
+            order_string_from_web = Mid(order_string_from_web, end_pos, order_string_from_web.Length)
+            text_block = ""
             j = 1
             row = 1
             For product_index = 1 To tmpStringArray.Length
-                Tekstplock = tmpStringArray(product_index - 1)
-                Tekstplock = Mid(Tekstplock, 1, Tekstplock.Length - 1)
-                tmpStringArray2 = Tekstplock.Split(Chr(126))
+                text_block = tmpStringArray(product_index - 1)
+                text_block = Mid(text_block, 1, text_block.Length - 1)
+                tmpStringArray2 = text_block.Split(Chr(126))
 
                 value_type(row + 1) = "product_name"
                 order_information(row + 1) = tmpStringArray2((j - 2) + 1)
@@ -1133,7 +1133,7 @@ Payment_method_details:
                 num_of_options = Convert.ToInt32(order_information(row + 3))
                 j = j + 5
                 row = row + 4
-                For flower = 1 To num_of_options
+                For end_pos = 1 To num_of_options
                     row = row + 1
                     value_type(row) = "option_name"
                     order_information(row) = tmpStringArray2(j - 2)
@@ -1161,12 +1161,12 @@ Payment_method_details:
 
         Try
             ''''''''''Delivery details
-            Tekstplock = ""
+            text_block = ""
             start_pos = InStr(1, order_string_from_web, Chr(37), CompareMethod.Text)
-            flower = InStr((start_pos + 1), order_string_from_web, Chr(37), CompareMethod.Text)  'InStr(First Appears % i mean the end of product Section
-            Tekstplock = Mid(order_string_from_web, start_pos + 1, flower - (start_pos + 1))
-            tmpStringArray = Tekstplock.Split(Chr(38))
-            order_string_from_web = Mid(order_string_from_web, flower + 1, order_string_from_web.Length)
+            end_pos = InStr((start_pos + 1), order_string_from_web, Chr(37), CompareMethod.Text)  'InStr(First Appears % i mean the end of product Section
+            text_block = Mid(order_string_from_web, start_pos + 1, end_pos - (start_pos + 1))
+            tmpStringArray = text_block.Split(Chr(38))
+            order_string_from_web = Mid(order_string_from_web, end_pos + 1, order_string_from_web.Length)
             first_row = row
             For j = 1 To tmpStringArray.Length
                 row = row + 1
@@ -1184,11 +1184,11 @@ Payment_method_details:
             'payment_title
             'payment_description
             'payment_additional_info
-            Tekstplock = ""
-            start_pos = InStr(1, order_string_from_web, Chr(36), CompareMethod.Text) : flower = InStr((start_pos + 1), order_string_from_web, Chr(36), CompareMethod.Text)
-            Tekstplock = Mid(order_string_from_web, start_pos + 1, flower - (start_pos + 1))
-            order_string_from_web = Mid(order_string_from_web, flower + 1, order_string_from_web.Length)
-            tmpStringArray = Tekstplock.Split(Chr(126))
+            text_block = ""
+            start_pos = InStr(1, order_string_from_web, Chr(36), CompareMethod.Text) : end_pos = InStr((start_pos + 1), order_string_from_web, Chr(36), CompareMethod.Text)
+            text_block = Mid(order_string_from_web, start_pos + 1, end_pos - (start_pos + 1))
+            order_string_from_web = Mid(order_string_from_web, end_pos + 1, order_string_from_web.Length)
+            tmpStringArray = text_block.Split(Chr(126))
             row = row + 1
             value_type(row) = "payment_title"
             order_information(row) = tmpStringArray(0)
@@ -1204,19 +1204,19 @@ Payment_method_details:
 
         Try
             'Extra Profile fileds
-            Tekstplock = ""
+            text_block = ""
             start_pos = InStr(1, order_string_from_web, Chr(94), CompareMethod.Text)
             j = 1
             first_row = row
-            While start_pos <> 0 And flower <> 0
+            While start_pos <> 0 And end_pos <> 0
                 start_pos = InStr(1, order_string_from_web, Chr(94), CompareMethod.Text)
-                flower = InStr((start_pos + 1), order_string_from_web, Chr(94), CompareMethod.Text)
+                end_pos = InStr((start_pos + 1), order_string_from_web, Chr(94), CompareMethod.Text)
                 row = row + 1
                 value_type(row) = "extra_profile_field"
-                order_information(row) = Mid(order_string_from_web, start_pos + 1, flower - 2)
-                order_string_from_web = Mid(order_string_from_web, flower, order_string_from_web.Length)
+                order_information(row) = Mid(order_string_from_web, start_pos + 1, end_pos - 2)
+                order_string_from_web = Mid(order_string_from_web, end_pos, order_string_from_web.Length)
                 start_pos = InStr(1, order_string_from_web, Chr(94), CompareMethod.Text)
-                flower = InStr((start_pos + 1), order_string_from_web, Chr(94), CompareMethod.Text)
+                end_pos = InStr((start_pos + 1), order_string_from_web, Chr(94), CompareMethod.Text)
                 j = j + 1
             End While
         Catch ex As Exception
@@ -1227,10 +1227,10 @@ Payment_method_details:
         Try
             row = row + 1
             start_pos = InStr(1, order_string_from_web, Chr(126), CompareMethod.Text)
-            flower = InStr((start_pos + 1), order_string_from_web, Chr(126), CompareMethod.Text)
-            Tekstplock = Mid(order_string_from_web, start_pos + 1, flower - (start_pos + 1))
+            end_pos = InStr((start_pos + 1), order_string_from_web, Chr(126), CompareMethod.Text)
+            text_block = Mid(order_string_from_web, start_pos + 1, end_pos - (start_pos + 1))
             value_type(row) = "order_note"
-            order_information(row) = Tekstplock
+            order_information(row) = text_block
             TextBox2.Text = "Data received ok"
         Catch ex As Exception
             TextBox2.Text = "Aplication got wrong data!"
@@ -1242,9 +1242,9 @@ Payment_method_details:
         Dim itemFont As Font
 
         Dim j As Integer
-        Dim Tekstplock As String
+        Dim text_block As String
         Dim start_pos As Integer
-        Dim flower As Integer
+        Dim end_pos As Integer
 
         Dim first_row As Integer
         Dim row As Integer
@@ -1310,8 +1310,8 @@ Payment_method_details:
         'Initializa first two values for the Order
         Try
             start_pos = InStr(1, order_string_from_web, Chr(42), CompareMethod.Text)
-            Tekstplock = Mid(order_string_from_web, 1, start_pos - 1)
-            tmpStringArray = Tekstplock.Split(Chr(35))
+            text_block = Mid(order_string_from_web, 1, start_pos - 1)
+            tmpStringArray = text_block.Split(Chr(35))
             value_type(0) = "order_id" : order_information(0) = tmpStringArray(1)
             value_type(1) = "items_amount" : order_information(1) = tmpStringArray(0)
         Catch ex As Exception
@@ -1321,18 +1321,18 @@ Payment_method_details:
         End Try
 
         Try
-            Tekstplock = ""
-            flower = InStr((start_pos + 1), order_string_from_web, Chr(37), CompareMethod.Text) 'InStr(First Appears % i mean the end of product Section
-            Tekstplock = Mid(order_string_from_web, start_pos + 1, flower - (start_pos + 1))
-            tmpStringArray = Tekstplock.Split(Chr(42))
-            order_string_from_web = Mid(order_string_from_web, flower, order_string_from_web.Length)
-            Tekstplock = ""
+            text_block = ""
+            end_pos = InStr((start_pos + 1), order_string_from_web, Chr(37), CompareMethod.Text) 'InStr(First Appears % i mean the end of product Section
+            text_block = Mid(order_string_from_web, start_pos + 1, end_pos - (start_pos + 1))
+            tmpStringArray = text_block.Split(Chr(42))
+            order_string_from_web = Mid(order_string_from_web, end_pos, order_string_from_web.Length)
+            text_block = ""
             j = 1
             row = 1
             For product_index = 1 To tmpStringArray.Length
-                Tekstplock = tmpStringArray(product_index - 1)
-                Tekstplock = Mid(Tekstplock, 1, Tekstplock.Length - 1)
-                tmpStringArray2 = Tekstplock.Split(Chr(126))
+                text_block = tmpStringArray(product_index - 1)
+                text_block = Mid(text_block, 1, text_block.Length - 1)
+                tmpStringArray2 = text_block.Split(Chr(126))
 
                 value_type(row + 1) = "product_name"
                 order_information(row + 1) = tmpStringArray2((j - 2) + 1)
@@ -1345,7 +1345,7 @@ Payment_method_details:
                 num_of_options = Convert.ToInt32(order_information(row + 3))
                 j = j + 5
                 row = row + 4
-                For flower = 1 To num_of_options
+                For end_pos = 1 To num_of_options
                     row = row + 1
                     value_type(row) = "option_name"
                     order_information(row) = tmpStringArray2(j - 2)
@@ -1381,12 +1381,12 @@ Payment_method_details:
         Next
         RichTextBox1.Text = RichTextBox1.Text & "----Τέλος----------" & vbCrLf
         Try
-            Tekstplock = ""
+            text_block = ""
             start_pos = InStr(1, order_string_from_web, Chr(37), CompareMethod.Text)
-            flower = InStr((start_pos + 1), order_string_from_web, Chr(37), CompareMethod.Text)  'InStr(First Appears % i mean the end of product Section
-            Tekstplock = Mid(order_string_from_web, start_pos + 1, flower - (start_pos + 1))
-            tmpStringArray = Tekstplock.Split(Chr(38))
-            order_string_from_web = Mid(order_string_from_web, flower + 1, order_string_from_web.Length)
+            end_pos = InStr((start_pos + 1), order_string_from_web, Chr(37), CompareMethod.Text)  'InStr(First Appears % i mean the end of product Section
+            text_block = Mid(order_string_from_web, start_pos + 1, end_pos - (start_pos + 1))
+            tmpStringArray = text_block.Split(Chr(38))
+            order_string_from_web = Mid(order_string_from_web, end_pos + 1, order_string_from_web.Length)
             first_row = row
             For j = 1 To tmpStringArray.Length
                 row = row + 1
@@ -1410,11 +1410,11 @@ Payment_method_details:
             'payment_title
             'payment_description
             'payment_additional_info
-            Tekstplock = ""
-            start_pos = InStr(1, order_string_from_web, Chr(36), CompareMethod.Text) : flower = InStr((start_pos + 1), order_string_from_web, Chr(36), CompareMethod.Text)
-            Tekstplock = Mid(order_string_from_web, start_pos + 1, flower - (start_pos + 1))
-            order_string_from_web = Mid(order_string_from_web, flower + 1, order_string_from_web.Length)
-            tmpStringArray = Tekstplock.Split(Chr(126))
+            text_block = ""
+            start_pos = InStr(1, order_string_from_web, Chr(36), CompareMethod.Text) : end_pos = InStr((start_pos + 1), order_string_from_web, Chr(36), CompareMethod.Text)
+            text_block = Mid(order_string_from_web, start_pos + 1, end_pos - (start_pos + 1))
+            order_string_from_web = Mid(order_string_from_web, end_pos + 1, order_string_from_web.Length)
+            tmpStringArray = text_block.Split(Chr(126))
             row = row + 1
             value_type(row) = "payment_title"
             order_information(row) = tmpStringArray(0)
@@ -1439,19 +1439,19 @@ Payment_method_details:
         MsgBox(order_string_from_web)
         Try
             'Extra Profile fileds
-            Tekstplock = ""
+            text_block = ""
             start_pos = InStr(1, order_string_from_web, Chr(94), CompareMethod.Text)
             j = 1
             first_row = row
-            While start_pos <> 0 And flower <> 0
+            While start_pos <> 0 And end_pos <> 0
                 start_pos = InStr(1, order_string_from_web, Chr(94), CompareMethod.Text)
-                flower = InStr((start_pos + 1), order_string_from_web, Chr(94), CompareMethod.Text)
+                end_pos = InStr((start_pos + 1), order_string_from_web, Chr(94), CompareMethod.Text)
                 row = row + 1
                 value_type(row) = "extra_profile_field"
-                order_information(row) = Mid(order_string_from_web, start_pos + 1, flower - 2)
-                order_string_from_web = Mid(order_string_from_web, flower, order_string_from_web.Length)
+                order_information(row) = Mid(order_string_from_web, start_pos + 1, end_pos - 2)
+                order_string_from_web = Mid(order_string_from_web, end_pos, order_string_from_web.Length)
                 start_pos = InStr(1, order_string_from_web, Chr(94), CompareMethod.Text)
-                flower = InStr((start_pos + 1), order_string_from_web, Chr(94), CompareMethod.Text)
+                end_pos = InStr((start_pos + 1), order_string_from_web, Chr(94), CompareMethod.Text)
                 j = j + 1
             End While
 
@@ -1471,10 +1471,10 @@ Payment_method_details:
         Try
             row = row + 1
             start_pos = InStr(1, order_string_from_web, Chr(126), CompareMethod.Text)
-            flower = InStr((start_pos + 1), order_string_from_web, Chr(126), CompareMethod.Text)
-            Tekstplock = Mid(order_string_from_web, start_pos + 1, flower - (start_pos + 1))
+            end_pos = InStr((start_pos + 1), order_string_from_web, Chr(126), CompareMethod.Text)
+            text_block = Mid(order_string_from_web, start_pos + 1, end_pos - (start_pos + 1))
             value_type(row) = "order_note"
-            order_information(row) = Tekstplock
+            order_information(row) = text_block
 
             RichTextBox1.Text = RichTextBox1.Text & "-----ORDER NOTE---------" & vbCrLf
             RichTextBox1.Text = RichTextBox1.Text & value_type(row) & "------>" & order_information(row) & vbCrLf
