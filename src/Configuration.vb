@@ -20,8 +20,7 @@ Partial Public Class Configuration
         Dim data As Object = Nothing
         Try
 
-            Dim favoriteColors As String()
-            Dim Order_Note_Array As String
+            Dim ignore_values_text As String
 
             ' Reads the file as UTF-16 (Encoding.Unicode), so whatever writes config.txt must use
             ' the same encoding. The relative path resolves against the current working directory.
@@ -240,16 +239,13 @@ Partial Public Class Configuration
             General.Order_Note_Font_size = data.ReadLine
             NumericUpDown47.Value = General.Order_Note_Font_size
 
-            Order_Note_Array = ""
-            Order_Note_Array = data.ReadLine
-            TextBox9.Text = Order_Note_Array
+            ignore_values_text = data.ReadLine
+            TextBox9.Text = ignore_values_text
 
 
             ' Splits on each single space, so repeated spaces leave empty entries. For example,
             ' "no  onion" gives {"no", "", "onion"}.
-            favoriteColors = Split(Order_Note_Array, " ")
-
-            General.public_array_ignore_values = favoriteColors
+            General.public_array_ignore_values = Split(ignore_values_text, " ")
 
             General.Active_on_start = data.ReadLine
             ' Only the exact text "0" turns auto-start off; any other value turns it on.

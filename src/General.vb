@@ -172,14 +172,10 @@ Public Class General
             Exit Sub
         End If
 
-        Dim Mystr As String
-
-
         Dim httpRequest As New WinHttp.WinHttpRequest
         Dim remote_url_to_look As String
         remote_url_to_look = remote_url & "?code=" & Uri.EscapeDataString(pass_word) & "&action=update_order" & "&order_id=" & j.ToString() & "&cpm=" & cs_cart_company_id & "&lang=" & cs_cart_lang_code
-        Mystr = remote_url_to_look
-        httpRequest.Open("POST", Mystr, True)
+        httpRequest.Open("POST", remote_url_to_look, True)
         Try
             httpRequest.Send()
         Catch
@@ -193,7 +189,6 @@ Public Class General
             order_string_from_web = httpRequest.ResponseText
 
             If httpRequest.Status <> 200 Then
-                Dim er As String = "Aplication is not able to get data from the destination url " & remote_url
                 TextBox2.Text = "Get data error: " & remote_url
                 TextBox1.Text += 1
                 Exit Sub
@@ -265,11 +260,8 @@ Public Class General
     End Sub
     Public Function print_product_option(ByVal value_to_print As String) As Boolean
 
-        Dim duplicate_flag As Boolean
-
         For p As Integer = 0 To public_array_ignore_values.Length - 1
             If value_to_print = public_array_ignore_values(p) Then
-                duplicate_flag = False
                 Exit Function
             End If
         Next
@@ -280,19 +272,9 @@ Public Class General
         Dim NoteFontHead As Font
         Dim NoteFont As Font
 
-        Dim topMargin As Integer
-        Dim rightMargin As Integer
-        Dim bottomMargin As Integer
-        Dim leftMargin As Integer
         Dim measuredColumns As Integer
         Dim measuredRows As Integer
         Dim measurementStr As String
-        Dim mrgn As System.Drawing.Printing.Margins = prnDoc.DefaultPageSettings.Margins
-        leftMargin = mrgn.Left  ' Left margin
-        rightMargin = mrgn.Right  ' Right margin
-        bottomMargin = mrgn.Top  ' Top margin
-        topMargin = mrgn.Bottom  ' Bottom margin
-        mrgn = Nothing
 
         Dim HeadFont As Font = New Font("Arial", Head_Text_Font1_size, FontStyle.Bold) 'Font's name and size!
         Dim Head2Font As Font = New Font("Arial", Head_Text_Font2_size, FontStyle.Bold) 'Font's name and size!
@@ -500,8 +482,7 @@ Public Class General
 
                 xp = xp + 1
                 Dim cost As Decimal
-                Dim costvalue As String = order_information(xp)
-                cost = Decimal.Parse(costvalue, System.Globalization.CultureInfo.InvariantCulture)
+                cost = Decimal.Parse(order_information(xp), System.Globalization.CultureInfo.InvariantCulture)
                 Total_Order_Cost = Decimal.Add(cost, Total_Order_Cost)
                 StringToPrint = cost.ToString
                 StringToPrint = StringToPrint & (currency_to_print)
@@ -622,9 +603,7 @@ Public Class General
         measurementStr = StringToPrint.Substring(0, measuredColumns)
         e.Graphics.DrawString(measurementStr, MainFontPercentTotalCost, Brushes.Black, pageArea, stringFormat)
 
-        Dim ldouble As Decimal
-        ldouble = Total_Order_Cost
-        TextBox_Total_Cost.Text = ldouble.ToString() & (currency_to_print)
+        TextBox_Total_Cost.Text = Total_Order_Cost.ToString() & (currency_to_print)
 
         StringToPrint = TextBox_Total_Cost.Text
         '*********Measurements
@@ -1011,11 +990,6 @@ Payment_method_details:
         prnDoc.OriginAtMargins = True
         prnDoc.DefaultPageSettings.Margins = New System.Drawing.Printing.Margins(0, 0, 0, 0)
         pages = New Dictionary(Of Integer, pageDetails)
-        Dim marginLeft As Integer
-        Dim marginTop As Integer
-
-        marginLeft = prnDoc.DefaultPageSettings.PrintableArea.Width - 40
-        marginTop = prnDoc.DefaultPageSettings.PrintableArea.Height - 40
 
     End Sub
 
@@ -1032,14 +1006,12 @@ Payment_method_details:
         Dim tmpStringArray() As String
         Dim tmpStringArray2() As String
         Dim num_of_options As Integer
-        Dim toke As String
 
         Dim httpRequest As New WinHttp.WinHttpRequest
         Dim remote_url_to_look As String
         remote_url_to_look = remote_url & "?code=" & Uri.EscapeDataString(pass_word) & "&action=getnew" & "&cpm=" & cs_cart_company_id & "&lang=" & cs_cart_lang_code
-        toke = remote_url_to_look
         Try
-            httpRequest.Open("POST", toke, True)
+            httpRequest.Open("POST", remote_url_to_look, True)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -1056,7 +1028,6 @@ Payment_method_details:
             order_string_from_web = httpRequest.ResponseText
 
             If httpRequest.Status <> 200 Then
-                Dim er As String = "Aplication is not able to get data from the destination url " & remote_url
                 TextBox2.Text = "Get data error: " & remote_url
                 TextBox1.Text += 1
                 Exit Sub
@@ -1255,12 +1226,10 @@ Payment_method_details:
 
         Dim num_of_options As Integer
 
-        Dim toke As String
         Dim httpRequest As New WinHttp.WinHttpRequest
         Dim remote_url_to_look As String
         remote_url_to_look = remote_url & "?code=" & Uri.EscapeDataString(pass_word) & "&action=getnew" & "&cpm=" & cs_cart_company_id & "&lang=" & cs_cart_lang_code
-        toke = remote_url_to_look
-        httpRequest.Open("POST", toke, True)
+        httpRequest.Open("POST", remote_url_to_look, True)
         Try
             httpRequest.Send()
         Catch
@@ -1273,7 +1242,6 @@ Payment_method_details:
             order_string_from_web = httpRequest.ResponseText
 
             If httpRequest.Status <> 200 Then
-                Dim er As String = "Aplication is not able to get data from the destination url " & remote_url
                 TextBox2.Text = "Get data error: " & remote_url
                 TextBox1.Text += 1
                 Exit Sub
