@@ -281,9 +281,9 @@ Public Class General
         Dim MainFont As Font = New Font("Arial", Normal_Text_Font1_size, FontStyle.Regular) 'Font's name and size!
         Dim Line3Font As Font = New Font("Arial", Normal_Text_3th_line_size, FontStyle.Regular) 'Font's name and size!
         Dim Line4Font As Font = New Font("Arial", Normal_Text_4th_line_size, FontStyle.Regular) 'Font's name and size!
-        Dim MainFontPercent As Font = New Font("Arial", Normal_Product_Text_Font_size, FontStyle.Regular) 'Font's name and size!
-        Dim MainFontPercentOptions As Font = New Font("Arial", Normal_Option_Text_Font_size, FontStyle.Regular) 'Font's name and size!
-        Dim MainFontPercentTotalCost As Font
+        Dim ProductFont As Font = New Font("Arial", Normal_Product_Text_Font_size, FontStyle.Regular) 'Font's name and size!
+        Dim OptionFont As Font = New Font("Arial", Normal_Option_Text_Font_size, FontStyle.Regular) 'Font's name and size!
+        Dim TotalCostFont As Font
 
         If is_new_print_order = True Then
             from_top_number = from_top_number + e.MarginBounds.Top
@@ -448,8 +448,8 @@ Public Class General
                 '*********Measurements
                 pageArea.X = from_left_number + from_left_only_for_product_print
                 If is_new_print_order Then
-                    pageArea.Y = Current_position_from_the_top + Products_Begin_Distance + MainFontPercent.GetHeight()
-                    Current_position_from_the_top = Current_position_from_the_top + Products_Begin_Distance + MainFontPercent.GetHeight()
+                    pageArea.Y = Current_position_from_the_top + Products_Begin_Distance + ProductFont.GetHeight()
+                    Current_position_from_the_top = Current_position_from_the_top + Products_Begin_Distance + ProductFont.GetHeight()
                 Else
                     pageArea.Y = Current_position_from_the_top + Products_Begin_Distance
                     Current_position_from_the_top = Current_position_from_the_top + Products_Begin_Distance
@@ -457,11 +457,11 @@ Public Class General
                 End If
                 pageArea.Width = e.MarginBounds.Width
                 pageArea.Height = e.MarginBounds.Height
-                e.Graphics.MeasureString(StringToPrint, MainFontPercent, sizeF, stringFormat, measuredColumns, measuredRows)
+                e.Graphics.MeasureString(StringToPrint, ProductFont, sizeF, stringFormat, measuredColumns, measuredRows)
                 measurementStr = StringToPrint.Substring(0, measuredColumns)
                 stringFormat.Alignment = StringAlignment.Near
-                e.Graphics.DrawString(measurementStr, MainFontPercent, Brushes.Black, pageArea, stringFormat)
-                RichTextBox_Current_Order.SelectionFont = MainFontPercent
+                e.Graphics.DrawString(measurementStr, ProductFont, Brushes.Black, pageArea, stringFormat)
+                RichTextBox_Current_Order.SelectionFont = ProductFont
                 RichTextBox_Current_Order.SelectionAlignment = HorizontalAlignment.Left
                 RichTextBox_Current_Order.AppendText(measurementStr)
 
@@ -489,21 +489,21 @@ Public Class General
                 '*********Measurements
                 pageArea.X = e.MarginBounds.Width - from_right_only_for_product_print_cost
                 If measuredRows > 1 Then
-                    pageArea.Y = pageArea.Y + MainFontPercent.GetHeight
+                    pageArea.Y = pageArea.Y + ProductFont.GetHeight
                 End If
                 pageArea.Width = e.MarginBounds.Width
                 pageArea.Height = e.MarginBounds.Height
-                e.Graphics.MeasureString(StringToPrint, MainFontPercent, sizeF, stringFormat, measuredColumns, measuredRows)
+                e.Graphics.MeasureString(StringToPrint, ProductFont, sizeF, stringFormat, measuredColumns, measuredRows)
                 measurementStr = StringToPrint.Substring(0, measuredColumns)
                 stringFormat.Alignment = StringAlignment.Near
-                e.Graphics.DrawString(measurementStr, MainFontPercent, Brushes.Black, pageArea, stringFormat)
-                RichTextBox_Current_Order.SelectionFont = MainFontPercent
+                e.Graphics.DrawString(measurementStr, ProductFont, Brushes.Black, pageArea, stringFormat)
+                RichTextBox_Current_Order.SelectionFont = ProductFont
                 RichTextBox_Current_Order.SelectionAlignment = HorizontalAlignment.Left
                 RichTextBox_Current_Order.AppendText("    " + measurementStr + vbCrLf)
 
             End If
 
-            RichTextBox_Current_Order.SelectionFont = MainFontPercentOptions
+            RichTextBox_Current_Order.SelectionFont = OptionFont
             RichTextBox_Current_Order.SelectionAlignment = HorizontalAlignment.Left
             RichTextBox_Current_Order.AppendText(vbCrLf)
             If there_options Then
@@ -522,16 +522,16 @@ Public Class General
                         StringToPrint = order_information(xp)
 
                         pageArea.X = from_left_number + options_distance_from_Left
-                        pageArea.Y = Current_position_from_the_top + option_distance_from_product_name + MainFontPercentOptions.GetHeight()
+                        pageArea.Y = Current_position_from_the_top + option_distance_from_product_name + OptionFont.GetHeight()
                         pageArea.Width = e.MarginBounds.Width
                         pageArea.Height = e.MarginBounds.Height
-                        e.Graphics.MeasureString(StringToPrint, MainFontPercentOptions, sizeF, stringFormat, measuredColumns, measuredRows)
+                        e.Graphics.MeasureString(StringToPrint, OptionFont, sizeF, stringFormat, measuredColumns, measuredRows)
                         measurementStr = StringToPrint.Substring(0, measuredColumns)
 
                         stringFormat.Trimming = StringTrimming.Word
                         stringFormat.Alignment = StringAlignment.Near
-                        e.Graphics.DrawString(measurementStr, MainFontPercentOptions, Brushes.Black, pageArea, stringFormat)
-                        RichTextBox_Current_Order.SelectionFont = MainFontPercentOptions
+                        e.Graphics.DrawString(measurementStr, OptionFont, Brushes.Black, pageArea, stringFormat)
+                        RichTextBox_Current_Order.SelectionFont = OptionFont
                         RichTextBox_Current_Order.SelectionAlignment = HorizontalAlignment.Left
 
                         RichTextBox_Current_Order.AppendText("  " & measurementStr)
@@ -545,19 +545,19 @@ Public Class General
                         sizeF.Width = e.MarginBounds.Width - (e.MarginBounds.Width - options_distance_from_Right_for_Value)
                         stringFormat.Trimming = StringTrimming.Word
                         stringFormat.Alignment = StringAlignment.Near
-                        e.Graphics.MeasureString(StringToPrint, MainFontPercentOptions, sizeF, stringFormat, measuredColumns, measuredRows)
+                        e.Graphics.MeasureString(StringToPrint, OptionFont, sizeF, stringFormat, measuredColumns, measuredRows)
                         measurementStr = StringToPrint.Substring(0, measuredColumns)
                         If measuredRows > 1 Then
-                            pageArea.Y = Current_position_from_the_top + option_distance_from_product_name + (MainFontPercentOptions.GetHeight * 2)
+                            pageArea.Y = Current_position_from_the_top + option_distance_from_product_name + (OptionFont.GetHeight * 2)
                             pageArea.X = from_left_number + options_distance_from_Left
-                            Current_position_from_the_top = Current_position_from_the_top + option_distance_from_product_name + (MainFontPercentOptions.GetHeight * 2)
+                            Current_position_from_the_top = Current_position_from_the_top + option_distance_from_product_name + (OptionFont.GetHeight * 2)
                             Current_position_from_the_top = Current_position_from_the_top + distance_bettween_options
                         Else
-                            Current_position_from_the_top = Current_position_from_the_top + option_distance_from_product_name + MainFontPercentOptions.GetHeight
+                            Current_position_from_the_top = Current_position_from_the_top + option_distance_from_product_name + OptionFont.GetHeight
                             Current_position_from_the_top = Current_position_from_the_top + distance_bettween_options
                         End If
-                        e.Graphics.DrawString(measurementStr, MainFontPercentOptions, Brushes.Black, pageArea, stringFormat)
-                        RichTextBox_Current_Order.SelectionFont = MainFontPercentOptions
+                        e.Graphics.DrawString(measurementStr, OptionFont, Brushes.Black, pageArea, stringFormat)
+                        RichTextBox_Current_Order.SelectionFont = OptionFont
                         RichTextBox_Current_Order.SelectionAlignment = HorizontalAlignment.Left
                         RichTextBox_Current_Order.AppendText("     " + measurementStr + vbCrLf)
                         RichTextBox_Current_Order.AppendText(vbCrLf)
@@ -592,16 +592,16 @@ Public Class General
             End If
 
         End While
-        MainFontPercentTotalCost = New Font("Arial", Total_cost_text_Font_size, FontStyle.Bold)
+        TotalCostFont = New Font("Arial", Total_cost_text_Font_size, FontStyle.Bold)
         StringToPrint = total_cost_text
         '*********Measurements
         pageArea.X = Total_cost_print_from_left_number
-        pageArea.Y = Current_position_from_the_top + Total_cost_distance_from_previous_line_number + MainFontPercentTotalCost.GetHeight()
+        pageArea.Y = Current_position_from_the_top + Total_cost_distance_from_previous_line_number + TotalCostFont.GetHeight()
         pageArea.Width = e.MarginBounds.Width
         pageArea.Height = e.MarginBounds.Height
-        e.Graphics.MeasureString(StringToPrint, MainFontPercentTotalCost, sizeF, stringFormat, measuredColumns, measuredRows)
+        e.Graphics.MeasureString(StringToPrint, TotalCostFont, sizeF, stringFormat, measuredColumns, measuredRows)
         measurementStr = StringToPrint.Substring(0, measuredColumns)
-        e.Graphics.DrawString(measurementStr, MainFontPercentTotalCost, Brushes.Black, pageArea, stringFormat)
+        e.Graphics.DrawString(measurementStr, TotalCostFont, Brushes.Black, pageArea, stringFormat)
 
         TextBox_Total_Cost.Text = Total_Order_Cost.ToString() & (currency_to_print)
 
@@ -610,29 +610,29 @@ Public Class General
         pageArea.X = e.MarginBounds.Width - Total_cost_value_distance_from_right
         pageArea.Width = e.MarginBounds.Width
         pageArea.Height = e.MarginBounds.Height
-        e.Graphics.MeasureString(StringToPrint, MainFontPercentTotalCost, sizeF, stringFormat, measuredColumns, measuredRows)
+        e.Graphics.MeasureString(StringToPrint, TotalCostFont, sizeF, stringFormat, measuredColumns, measuredRows)
         measurementStr = StringToPrint.Substring(0, measuredColumns)
         stringFormat.Alignment = StringAlignment.Near
-        e.Graphics.DrawString(measurementStr, MainFontPercentTotalCost, Brushes.Black, pageArea, stringFormat)
-        RichTextBox_Current_Order.SelectionFont = MainFontPercentTotalCost
+        e.Graphics.DrawString(measurementStr, TotalCostFont, Brushes.Black, pageArea, stringFormat)
+        RichTextBox_Current_Order.SelectionFont = TotalCostFont
         RichTextBox_Current_Order.SelectionAlignment = HorizontalAlignment.Center
         RichTextBox_Current_Order.AppendText(total_cost_text & "      " & StringToPrint & vbCrLf)
         RichTextBox_Current_Order.AppendText(vbCrLf)
-        Current_position_from_the_top = Current_position_from_the_top + Total_cost_distance_from_previous_line_number + MainFontPercentTotalCost.GetHeight()
+        Current_position_from_the_top = Current_position_from_the_top + Total_cost_distance_from_previous_line_number + TotalCostFont.GetHeight()
 
         'start print Order Note
-        Dim figure As Integer
+        Dim note_search_row As Integer
         Dim find_order_note As Boolean
 Order_Note_head:
         'test order note
-        figure = 1
+        note_search_row = 1
         find_order_note = False
-        While figure < value_type.Length And find_order_note = False
-            If value_type(figure) = "order_note" Then
+        While note_search_row < value_type.Length And find_order_note = False
+            If value_type(note_search_row) = "order_note" Then
                 find_order_note = True
-                note_is_here = figure
+                note_is_here = note_search_row
             End If
-            figure = figure + 1
+            note_search_row = note_search_row + 1
         End While
         If order_information(note_is_here) <> "No Value" Then
             NoteFontHead = New Font("Arial", Order_Note_Font_size, FontStyle.Bold)
